@@ -67,14 +67,21 @@ Public Class Form1
             Dim FileInfoPng = DirInfo.GetFiles("*.png")
             Dim FileInfoBmpCaps = DirInfo.GetFiles("*.tiff")
 
-            ' With date sorting on, each extension group is sorted with clsCompareFileInfo on its
-            ' own. The list always stays grouped by extension in the order bmp, tiff, jpg, png.
+            ' Each extension group is sorted on its own, by date with clsCompareFileInfo or else by
+            ' name. The list always stays grouped by extension in the order bmp, tiff, jpg, png.
             If DatumToolStripMenuItem.Checked Then 'datum sortering
                 System.Array.Sort(FileInfoBmp, New clsCompareFileInfo())
                 System.Array.Sort(FileInfoTiff, New clsCompareFileInfo())
                 System.Array.Sort(FileInfoJpeg, New clsCompareFileInfo())
                 System.Array.Sort(FileInfoPng, New clsCompareFileInfo())
                 System.Array.Sort(FileInfoBmpCaps, New clsCompareFileInfo())
+            Else
+                Dim byName As Comparison(Of FileInfo) = Function(x, y) String.Compare(x.Name, y.Name, True)
+                System.Array.Sort(FileInfoBmp, byName)
+                System.Array.Sort(FileInfoTiff, byName)
+                System.Array.Sort(FileInfoJpeg, byName)
+                System.Array.Sort(FileInfoPng, byName)
+                System.Array.Sort(FileInfoBmpCaps, byName)
             End If
 
             Dim thisFileInfoBmp As FileInfo
@@ -273,7 +280,9 @@ Public Class Form1
                      GraphicsUnit.Pixel)
         gr.Dispose()
 
-        Dim saveName As String = ComboBoxSavePath.Text & TextboxSavename.Text
+        ' Image.Save hands the path to GDI+ as it is, so the folder's backslashes become the
+        ' separator of the system the program runs on.
+        Dim saveName As String = (ComboBoxSavePath.Text & TextboxSavename.Text).Replace("\", Path.DirectorySeparatorChar)
 
         If PNGToolStripMenuItem1.Checked = True Then
             saveName = saveName & ".png"
