@@ -65,7 +65,7 @@ Public Class Form1
             Dim FileInfoTiff = DirInfo.GetFiles("*.tiff")
             Dim FileInfoJpeg = DirInfo.GetFiles("*.jpg")
             Dim FileInfoPng = DirInfo.GetFiles("*.png")
-            Dim FileInfoBmpCaps = DirInfo.GetFiles("*.tiff")
+            Dim FileInfoBmpCaps = DirInfo.GetFiles("*.BMP")
 
             ' Each extension group is sorted on its own, by date with clsCompareFileInfo or else by
             ' name. The list always stays grouped by extension in the order bmp, tiff, jpg, png.
@@ -251,11 +251,10 @@ Public Class Form1
         Dim CropWidth As Integer = cropx2 - cropx1
         Dim cropHeigth As Integer = cropy2 - cropy1
         ' Resizing happens whenever enlarging is on. With enlarging off, it happens only when the
-        ' crop is larger than both maxima. A crop that exceeds just one of them is saved at its
-        ' own size.
+        ' crop is larger than either maximum. A crop within both is saved at its own size.
         If (CheckBoxResizePic.Checked = True) AndAlso
            ((CheckBoxIncreaseSmallPic.Checked = True) Or
-           (CheckBoxIncreaseSmallPic.Checked = False And CropWidth > NumericUpDownMaxWidth.Value And cropHeigth > NumericUpDownMaxHeight.Value)) Then
+           (CheckBoxIncreaseSmallPic.Checked = False And (CropWidth > NumericUpDownMaxWidth.Value Or cropHeigth > NumericUpDownMaxHeight.Value))) Then
             ' The crop is first scaled to the maximum width with the aspect ratio kept, and if it
             ' is then too tall it is rescaled to the maximum height. For example, a 1200x800 crop
             ' with max 400x400 becomes 400x267. A 600x1200 crop first gives 400x800, then 200x400.
@@ -527,7 +526,7 @@ Public Class Form1
         retrieveFileNamesFromDirectory()
         calcFFstep()
         If (amountOfFilenames > 0) Then
-            currentPicture = (amountOfFilenames + currentPicture - FFstep) Mod (amountOfFilenames)
+            currentPicture = (amountOfFilenames + currentPicture - FFstep Mod amountOfFilenames) Mod (amountOfFilenames)
             loadAndDrawCurrentPicture()
         End If
     End Sub
