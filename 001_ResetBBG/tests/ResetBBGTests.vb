@@ -1,8 +1,8 @@
 Public Class ResetBBGTests
+    Private ReadOnly settings As String = NewFolder()
     Private ReadOnly settingsFile As String
 
     Public Sub New()
-        Dim settings As String = NewFolder()
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", settings)
         settingsFile = IO.Path.Combine(settings, "velretia.bbg")
         IO.File.WriteAllText(settingsFile, "bbgversion_1.0.0")
@@ -12,7 +12,7 @@ Public Class ResetBBGTests
     Public Sub StartShowsTheSettingsFilePath()
         Dim window As New Reset_BBG.Form1()
         window.Show()
-        Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\velretia.bbg", window.LabelPath.Text)
+        Assert.Equal(settings & "\velretia.bbg", window.LabelPath.Text)
         window.Close()
     End Sub
 
