@@ -25,6 +25,13 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Copies a JPEG with EXIF tags from the test data into the picture folder.
+    ''' </summary>
+    Private Sub AddFixture(ByVal name As String)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name), Path.Combine(pictures, name))
+    End Sub
+
     Private Shared Sub AddPictures(ByVal folder As String, ByVal ParamArray names() As String)
         For Each name As String In names
             AddPicture(folder, name)
@@ -152,8 +159,8 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub PicturesTurnUprightOnLoadAndRotateBothWays()
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "a6.jpg"), Path.Combine(pictures, "a6.jpg"))
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "b8.jpg"), Path.Combine(pictures, "b8.jpg"))
+        AddFixture("a6.jpg")
+        AddFixture("b8.jpg")
         AddPicture(pictures, "c.png")
         Dim window As Form1 = Open()
         Dim shownPicture = Function() CType(window.PictureBox1.Image, Bitmap)
@@ -199,7 +206,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SavedJpegGetsItsOwnAndTheSourcesExifTags()
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "a6.jpg"), Path.Combine(pictures, "a6.jpg"))
+        AddFixture("a6.jpg")
         Dim window As Form1 = Open()
         Save(window, "crop1")
 
