@@ -598,7 +598,10 @@ Public Class Form1
 
         ' The bitmap is turned first and rotInfo updated before erasing. The reload in
         ' EraseCropRectangle then applies the new total rotation, not the old one.
+        ' A copy is turned: libgdiplus crashes turning a 24-bit bitmap that has been drawn.
+        bmp = bmp.Clone()
         bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        PictureBox1.Image = bmp
         rotInfo = (rotInfo + 270) Mod 360
         If isCropAreaMarked() Then
             EraseCropRectangle()
@@ -614,7 +617,10 @@ Public Class Form1
 
     Private Sub RotatePictureRight()
 
+        ' A copy is turned: libgdiplus crashes turning a 24-bit bitmap that has been drawn.
+        bmp = bmp.Clone()
         bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        PictureBox1.Image = bmp
         rotInfo = (rotInfo + 90) Mod 360
         If isCropAreaMarked() Then
             EraseCropRectangle()

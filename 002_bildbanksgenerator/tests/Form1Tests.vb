@@ -13,10 +13,10 @@ Public Class Form1Tests
     End Sub
 
     ''' <summary>
-    ''' Writes a picture whose left half is red and right half blue; the extension picks the format.
+    ''' Writes a 24-bit picture whose left half is red and right half blue; the extension picks the format.
     ''' </summary>
     Private Shared Sub AddPicture(ByVal folder As String, ByVal name As String, Optional ByVal width As Integer = 60, Optional ByVal height As Integer = 40)
-        Using picture As New Bitmap(width, height), gr As Graphics = Graphics.FromImage(picture)
+        Using picture As New Bitmap(width, height, PixelFormat.Format24bppRgb), gr As Graphics = Graphics.FromImage(picture)
             gr.Clear(Color.Blue)
             gr.FillRectangle(Brushes.Red, 0, 0, width \ 2, height)
             Dim formats As New Dictionary(Of String, ImageFormat) From {{".bmp", ImageFormat.Bmp}, {".tiff", ImageFormat.Tiff},
@@ -159,28 +159,36 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub PicturesTurnUprightOnLoadAndRotateBothWays()
+        AddPicture(pictures, "c.bmp")
         AddFixture("a6.jpg")
         AddFixture("b8.jpg")
-        AddPicture(pictures, "c.png")
         Dim window As Form1 = Open()
         Dim shownPicture = Function() CType(window.PictureBox1.Image, Bitmap)
+        ' The window paints the shown picture before each turn, as it does for a user.
+        Dim paintAndPress = Sub(button As Button)
+                                window.PictureBox1.Refresh()
+                                button.PerformClick()
+                            End Sub
+
+        ' c.bmp is red on the left: turned right, the red is at the top.
+        paintAndPress(window.ButtonRotRight)
+        Assert.Equal(New Size(40, 60), shownPicture().Size)
+        Assert.Equal(Color.Red.ToArgb, shownPicture().GetPixel(20, 5).ToArgb)
+        paintAndPress(window.ButtonRotLeft)
+        paintAndPress(window.ButtonRotLeft)
+        Assert.Equal(Color.Red.ToArgb, shownPicture().GetPixel(20, 55).ToArgb)
 
         ' a6.jpg is 80x40, red at the top, with orientation 6: turned right, the red is on the right.
+        window.ButtonNext.PerformClick()
         Assert.Equal(New Size(40, 80), shownPicture().Size)
         Assert.True(shownPicture().GetPixel(38, 40).R > 200 And shownPicture().GetPixel(1, 40).R < 50)
+        paintAndPress(window.ButtonRotLeft)
+        Assert.Equal(New Size(80, 40), shownPicture().Size)
+        Assert.True(shownPicture().GetPixel(40, 1).R > 200 And shownPicture().GetPixel(40, 38).R < 50)
         ' b8.jpg is 80x40, green at the top, with orientation 8: turned left, the green is on the left.
         window.ButtonNext.PerformClick()
         Assert.Equal(New Size(40, 80), shownPicture().Size)
         Assert.True(shownPicture().GetPixel(1, 40).G > 100 And shownPicture().GetPixel(38, 40).G < 50)
-
-        ' c.png is red on the left: turned right, the red is at the top.
-        window.ButtonNext.PerformClick()
-        window.ButtonRotRight.PerformClick()
-        Assert.Equal(New Size(40, 60), shownPicture().Size)
-        Assert.Equal(Color.Red.ToArgb, shownPicture().GetPixel(20, 5).ToArgb)
-        window.ButtonRotLeft.PerformClick()
-        window.ButtonRotLeft.PerformClick()
-        Assert.Equal(Color.Red.ToArgb, shownPicture().GetPixel(20, 55).ToArgb)
     End Sub
 
     <Fact>
