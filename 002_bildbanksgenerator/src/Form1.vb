@@ -617,7 +617,6 @@ Public Class Form1
 
     Private Sub RotatePictureRight()
 
-        ' A copy is turned: libgdiplus crashes turning a 24-bit bitmap that has been drawn.
         bmp = bmp.Clone()
         bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         PictureBox1.Image = bmp
