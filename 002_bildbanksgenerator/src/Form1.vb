@@ -364,8 +364,8 @@ Public Class Form1
                 file.Properties.Add(picExifData.Properties.Item(ExifTag.FocalLength))
                 file.Properties.Add(picExifData.Properties.Item(ExifTag.MaxApertureValue))
                 file.Properties.Add(picExifData.Properties.Item(ExifTag.MeteringMode))
-                file.Properties.Add(picExifData.Properties.Item(ExifTag.ImageLength))
-                file.Properties.Add(picExifData.Properties.Item(ExifTag.ImageWidth))
+                file.Properties.Add(New ExifUShort(ExifTag.ImageLength, CUShort(cropHeigth)))
+                file.Properties.Add(New ExifUShort(ExifTag.ImageWidth, CUShort(CropWidth)))
             Catch ex As Exception
             End Try
 
@@ -948,7 +948,7 @@ Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            infile.Close()
+            If infile IsNot Nothing Then infile.Close()
             Return 2
         End Try
 
