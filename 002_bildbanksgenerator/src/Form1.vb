@@ -258,11 +258,12 @@ Public Class Form1
             ' The crop is first scaled to the maximum width with the aspect ratio kept, and if it
             ' is then too tall it is rescaled to the maximum height. For example, a 1200x800 crop
             ' with max 400x400 becomes 400x267. A 600x1200 crop first gives 400x800, then 200x400.
+            ' A side never shrinks below one pixel.
             CropWidth = NumericUpDownMaxWidth.Value
-            cropHeigth = (cropy2 - cropy1) / ((cropx2 - cropx1) / CropWidth)
+            cropHeigth = Math.Max(1, (cropy2 - cropy1) / ((cropx2 - cropx1) / CropWidth))
             If (cropHeigth > NumericUpDownMaxHeight.Value) Then
                 cropHeigth = NumericUpDownMaxHeight.Value
-                CropWidth = (cropx2 - cropx1) / ((cropy2 - cropy1) / cropHeigth)
+                CropWidth = Math.Max(1, (cropx2 - cropx1) / ((cropy2 - cropy1) / cropHeigth))
             End If
         End If
 
@@ -299,11 +300,12 @@ Public Class Form1
 
         Dim result As DialogResult
         ' ButtonSave.Enabled = False doubles as the "go ahead and write" signal for the steps
-        ' below. If the name is taken and the user cancels, the button stays enabled and nothing
-        ' is written.
+        ' below. If the name is taken and the user cancels, the button is enabled, also after an
+        ' earlier save had disabled it, and nothing is written.
         If Not IO.File.Exists(saveName) Then
             ButtonSave.Enabled = False
         Else
+            ButtonSave.Enabled = True
             If SvenskaToolStripMenuItem.Checked = True Then
                 result = MessageBox.Show("Det finns redan en bildfil med detta namn." & vbCrLf &
                              "Genom att trycka 'OK' kommer den nuvarande bilden att skrivas över med denna nya bild.",
@@ -547,6 +549,8 @@ Public Class Form1
     Private Sub loadAndDrawCurrentPicture()
 
         If amountOfFilenames > 0 Then
+            ' A stored index may lie past the end of a folder that has lost pictures since.
+            currentPicture = currentPicture Mod amountOfFilenames
             ButtonDeletePic.Enabled = True
             ButtonPrev10Proc.Enabled = True
             ButtonPrevious.Enabled = True
@@ -559,7 +563,8 @@ Public Class Form1
 
             Dim tempPath As String = ComboBoxBasePath.Text + filename(currentPicture).ToString
             If (IO.File.Exists(tempPath)) Then
-                Dim fs As New FileStream(tempPath, FileMode.Open)
+                Dim fs As New FileStream(tempPath, FileMode.Open, FileAccess.Read)
+                Dim oldBmp As Bitmap = bmp
                 bmp = New Bitmap(fs)
                 fs.Close()
 
@@ -582,6 +587,7 @@ Public Class Form1
                 End Try
 
                 drawMyImage()
+                If oldBmp IsNot Nothing Then oldBmp.Dispose()
                 PictureBox1.Enabled = True
             End If
 
@@ -599,9 +605,11 @@ Public Class Form1
         ' The bitmap is turned first and rotInfo updated before erasing. The reload in
         ' EraseCropRectangle then applies the new total rotation, not the old one.
         ' A copy is turned: libgdiplus crashes turning a 24-bit bitmap that has been drawn.
+        Dim oldBmp As Bitmap = bmp
         bmp = bmp.Clone()
         bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         PictureBox1.Image = bmp
+        oldBmp.Dispose()
         rotInfo = (rotInfo + 270) Mod 360
         If isCropAreaMarked() Then
             EraseCropRectangle()
@@ -617,9 +625,11 @@ Public Class Form1
 
     Private Sub RotatePictureRight()
 
+        Dim oldBmp As Bitmap = bmp
         bmp = bmp.Clone()
         bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         PictureBox1.Image = bmp
+        oldBmp.Dispose()
         rotInfo = (rotInfo + 90) Mod 360
         If isCropAreaMarked() Then
             EraseCropRectangle()
@@ -675,7 +685,8 @@ Public Class Form1
     ''' </summary>
     Private Sub EraseCropRectangle()
 
-        Dim fs As New FileStream(ComboBoxBasePath.Text + filename(currentPicture).ToString, FileMode.Open)
+        Dim fs As New FileStream(ComboBoxBasePath.Text + filename(currentPicture).ToString, FileMode.Open, FileAccess.Read)
+        Dim oldBmp As Bitmap = bmp
         bmp = New Bitmap(fs)
         fs.Close()
         ' rotInfo is the total quarter-turn rotation, always 0, 90, 180 or 270. For example, two
@@ -688,13 +699,14 @@ Public Class Form1
             bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
         End If
         PictureBox1.Image = bmp
+        oldBmp.Dispose()
     End Sub
 
     Private Sub TrackBarCropLeft_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarCropLeft.Scroll
 
         ' Each pair of bars is kept at least one pixel apart, with left below right and up above
         ' low, so the crop never has zero or negative size.
-        If TrackBarCropLeft.Value > TrackBarCropRight.Value Then
+        If TrackBarCropLeft.Value >= TrackBarCropRight.Value Then
             TrackBarCropLeft.Value = TrackBarCropRight.Value - 1
         End If
 
@@ -703,7 +715,7 @@ Public Class Form1
 
     Private Sub TrackBarCropRight_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarCropRight.Scroll
 
-        If TrackBarCropLeft.Value > TrackBarCropRight.Value Then
+        If TrackBarCropLeft.Value >= TrackBarCropRight.Value Then
             TrackBarCropRight.Value = TrackBarCropLeft.Value + 1
         End If
 
@@ -712,7 +724,7 @@ Public Class Form1
     End Sub
 
     Private Sub TrackBarCropUp_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarCropUp.Scroll
-        If TrackBarCropUp.Value < TrackBarCropLow.Value Then
+        If TrackBarCropUp.Value <= TrackBarCropLow.Value Then
             TrackBarCropUp.Value = TrackBarCropLow.Value + 1
         End If
         drawCropRectangle()
@@ -720,7 +732,7 @@ Public Class Form1
     End Sub
 
     Private Sub TrackBarCropLow_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarCropLow.Scroll
-        If TrackBarCropUp.Value < TrackBarCropLow.Value Then
+        If TrackBarCropUp.Value <= TrackBarCropLow.Value Then
             TrackBarCropLow.Value = TrackBarCropUp.Value - 1
         End If
         drawCropRectangle()
@@ -992,9 +1004,9 @@ Public Class Form1
         Dim ypos = e.Y
 
         If xpos < 0 Then xpos = 0
-        If xpos > PictureBox1.Size.Width Then xpos = PictureBox1.Size.Width - 1
+        If xpos >= PictureBox1.Size.Width Then xpos = PictureBox1.Size.Width - 1
         If ypos < 0 Then ypos = 0
-        If ypos > PictureBox1.Size.Height Then ypos = PictureBox1.Size.Height - 1
+        If ypos >= PictureBox1.Size.Height Then ypos = PictureBox1.Size.Height - 1
 
         ' The drag direction decides which edge follows the mouse, and the bar set at MouseDown
         ' stays as the anchor.
@@ -1024,6 +1036,12 @@ Public Class Form1
         rect = New Rectangle(m_Pos1.X, m_Pos1.Y, m_Pos2.X - m_Pos1.X, m_Pos2.Y - m_Pos1.Y)
         ControlPaint.DrawReversibleFrame(rect, Me.BackColor, FrameStyle.Dashed)
 
+        ' A click, or a drag along a line, marks no area: the whole picture is the crop again.
+        If TrackBarCropLeft.Value = TrackBarCropRight.Value Or TrackBarCropUp.Value = TrackBarCropLow.Value Then
+            EraseCropRectangle()
+            recalcPictureboxProp()
+            Return
+        End If
         drawCropRectangle()
 
     End Sub
@@ -1079,10 +1097,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Enter in the name box saves straight away.
+    ''' Enter in the name box saves straight away, when the save button's three conditions hold.
     ''' </summary>
     Private Sub TextboxSavename_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextboxSavename.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And TextboxSavename.TextLength > 0 And ComboBoxSavePath.ForeColor = SystemColors.WindowText And PictureBox1.Visible Then
             savePicture()
         End If
     End Sub
@@ -1609,7 +1627,9 @@ Public Class Form1
 
         ToolTip1.SetToolTip(ButtonChangeBasePath, "Välj en mapp att presentera " & vbCrLf & "bilderna från.")
         ToolTip1.SetToolTip(ButtonChangeDestPath, "Välj en mapp att spara din" & vbCrLf & " bild i (din bildbank).")
-
+        ' Load comes after the window is scaled to the system's font, which stretches the picture
+        ' laid out in New: it is laid out again to match faktor.
+        If amountOfFilenames > 0 Then recalcPictureboxProp()
 
     End Sub
 

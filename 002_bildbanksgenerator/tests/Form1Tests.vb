@@ -94,14 +94,21 @@ Public Class Form1Tests
         Dim folder As String = pictures & "\"
         File.WriteAllLines(settingsFile, {"bbgversion_1.0.0", "1", folder, "1", folder, "1", "400", "400", "increase", "resize", "Svenska", "sortByFileName", "ff10prc", "jpeg"})
         Assert.Equal("b.png - Bild 2 av 2 - ", Shown(Start()))
+        ' The stored index outlives pictures deleted since: it wraps like browsing does.
+        File.WriteAllLines(settingsFile, {"bbgversion_1.0.0", "1", folder, "1", folder, "4", "400", "400", "increase", "resize", "Svenska", "sortByFileName", "ff10prc", "jpeg"})
+        Assert.Equal("a.png - Bild 1 av 2 - ", Shown(Start()))
     End Sub
 
     <Fact>
     Public Sub FoldersListTheirPicturesOnceOrShowTheSplash()
         AddPictures(pictures, "a.bmp", "b.tiff", "c.tiff", "d.jpg", "e.png", "F.BMP", "g.gif")
-        Dim window As Form1 = Open()
+        Dim window As Form1
+        ' Another program reads a.bmp meanwhile.
+        Using viewer As New FileStream(Path.Combine(pictures, "a.bmp"), FileMode.Open, FileAccess.Read, FileShare.Read)
+            window = Open()
+        End Using
         Assert.Equal("a.bmp - Bild 1 av 6 - ", Shown(window))
-        Assert.True(window.ButtonNext.Enabled)
+        Assert.True(window.ButtonNext.Enabled And window.PictureBox1.Image IsNot Nothing)
 
         Browse(window, Path.Combine(pictures, "missing"))
         Assert.Equal(Color.Red, window.ComboBoxBasePath.ForeColor)
@@ -110,6 +117,9 @@ Public Class Form1Tests
         Browse(window, NewFolder())
         Assert.True(window.PictureBoxSplash.Visible)
         Assert.False(window.ButtonNext.Enabled Or window.ButtonDeletePic.Enabled Or window.ButtonRotLeft.Enabled)
+        ' Enter in the name box saves nothing while no picture is shown.
+        Save(window, "none")
+        Assert.Empty(Directory.GetFiles(saveFolder))
 
         ' The recent list holds the folders opened, newest first.
         window.ComboBoxBasePath.SelectedIndex = 1
@@ -197,10 +207,14 @@ Public Class Form1Tests
         Dim window As Form1 = Open()
         window.LinjalerToolStripMenuItem.PerformClick()
         Assert.True(window.TrackBarCropLeft.Visible And window.TrackBarCropUp.Visible)
+        Dim move = Sub(ruler As TrackBar, value As Integer)
+                       ruler.Value = value
+                       Raise(ruler, "OnScroll", EventArgs.Empty)
+                   End Sub
 
+        Dim shown As Image = window.PictureBox1.Image
         For Each ruler In {(window.TrackBarCropLeft, 20), (window.TrackBarCropRight, 120), (window.TrackBarCropUp, 90), (window.TrackBarCropLow, 30)}
-            ruler.Item1.Value = ruler.Item2
-            Raise(ruler.Item1, "OnScroll", EventArgs.Empty)
+            move(ruler.Item1, ruler.Item2)
         Next
         window.CheckBoxResizePic.Checked = False
         window.PNGToolStripMenuItem1.PerformClick()
@@ -210,6 +224,53 @@ Public Class Form1Tests
         Assert.Equal(New Size(100, 60), crop.Size)
         Assert.Equal(Color.Red.ToArgb, crop.GetPixel(10, 30).ToArgb)
         Assert.Equal(Color.Blue.ToArgb, crop.GetPixel(95, 30).ToArgb)
+
+        ' Bars moved onto each other stay a pixel apart, and a resized side keeps that pixel.
+        move(window.TrackBarCropRight, 20)
+        Save(window, "column")
+        Assert.Equal(New Size(1, 60), Saved("column.png").Size)
+        move(window.TrackBarCropRight, 180)
+        move(window.TrackBarCropUp, 30)
+        window.CheckBoxResizePic.Checked = True
+        window.NumericUpDownMaxWidth.Value = 50
+        Save(window, "row")
+        Assert.Equal(New Size(50, 1), Saved("row.png").Size)
+
+        ' The pictures that the bars and browsing replace are released.
+        Assert.Throws(Of ArgumentException)(Function() shown.Width)
+        shown = window.PictureBox1.Image
+        window.ButtonNext.PerformClick()
+        Assert.Throws(Of ArgumentException)(Function() shown.Width)
+    End Sub
+
+    <Fact>
+    Public Sub TheMouseMarksTheCropUpToThePictureEdges()
+        AddPicture(pictures, "a.png", 1003, 1000)
+        Open()
+        Dim window As Form1 = Start()
+        window.PNGToolStripMenuItem1.PerformClick()
+        ' Presses at (x1, y1) and lets go at (x2, y2), with the pointer moving right and down.
+        Dim drag = Sub(x1 As Integer, y1 As Integer, x2 As Integer, y2 As Integer)
+                       Cursor.Position = New Point(10, 10)
+                       Raise(window.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x1, y1, 0))
+                       Cursor.Position = New Point(10 + x2 - x1, 10 + y2 - y1)
+                       Raise(window.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, x2, y2, 0))
+                       Raise(window.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x2, y2, 0))
+                   End Sub
+
+        ' Right after the start, a drag to the bottom right corner of the picture.
+        drag(0, 0, window.PictureBox1.Width, window.PictureBox1.Height)
+        Assert.True(window.TrackBarCropRight.Value > 990 And window.TrackBarCropLow.Value < 10)
+
+        ' A click marks no area: the whole picture is saved.
+        drag(50, 50, 50, 50)
+        Save(window, "whole")
+        Assert.Equal(New Size(400, 399), Saved("whole.png").Size)
+
+        ' 0.2 screen pixels a picture pixel: the box is 201 wide, one more than 1003 * 0.2 fills.
+        window.Size = New Size(516, 430)
+        drag(0, 0, window.PictureBox1.Width, window.PictureBox1.Height)
+        Assert.Equal({1000, 5}, {window.TrackBarCropRight.Value, window.TrackBarCropLow.Value})
     End Sub
 
     <Fact>
@@ -248,6 +309,10 @@ Public Class Form1Tests
         Assert.Equal(before, IO.File.GetLastWriteTime(file))
         Answering(DialogResult.OK, Sub() Save(window, "x"))
         Assert.NotEqual(before, IO.File.GetLastWriteTime(file))
+        ' Enter once more after that save, and Cancel: the file stays.
+        IO.File.SetLastWriteTime(file, before)
+        Answering(DialogResult.Cancel, Sub() Raise(window.TextboxSavename, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
+        Assert.Equal(before, IO.File.GetLastWriteTime(file))
     End Sub
 
     <Fact>
