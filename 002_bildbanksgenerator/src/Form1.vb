@@ -1402,7 +1402,6 @@ Public Class Form1
     Private Sub HämtaInställningarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HämtaInställningarToolStripMenuItem.Click
 
         Dim dia As New System.Windows.Forms.OpenFileDialog
-        Dim tempint As Integer
 
         If (SvenskaToolStripMenuItem.Checked = True) Then
             dia.Filter = "BBG-inställningar|*.bbg|Alla Filer|*.*"
@@ -1419,7 +1418,6 @@ Public Class Form1
 
         ' The stored picture index from the profile is shown in the current file list.
         loadIniFile(dia.FileName)
-        tempint = currentPicture
         loadAndDrawCurrentPicture()
 
     End Sub
