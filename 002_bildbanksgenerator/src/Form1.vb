@@ -1099,7 +1099,7 @@ Public Class Form1
     ''' <summary>
     ''' Enter in the name box saves straight away, when the save button's three conditions hold.
     ''' </summary>
-    Private Sub TextboxSavename_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextboxSavename.KeyDown
+    Private Sub TextboxSavename_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextboxSavename.KeyDown
         If e.KeyCode = Keys.Enter And TextboxSavename.TextLength > 0 And ComboBoxSavePath.ForeColor = SystemColors.WindowText And PictureBox1.Visible Then
             savePicture()
         End If
@@ -1250,7 +1250,7 @@ Public Class Form1
     ''' <summary>
     ''' Enter applies a typed folder path at once, the same as leaving the box.
     ''' </summary>
-    Private Sub ComboBoxBasePath_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxBasePath.KeyDown
+    Private Sub ComboBoxBasePath_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxBasePath.KeyDown
         If e.KeyCode = Keys.Enter Then
             basePathChanged(True)
         End If
@@ -1259,7 +1259,7 @@ Public Class Form1
     ''' <summary>
     ''' Enter in the save path moves on to the save name box.
     ''' </summary>
-    Private Sub ComboBoxSavePath_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxSavePath.KeyDown
+    Private Sub ComboBoxSavePath_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxSavePath.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             TextboxSavename.Focus()
