@@ -744,11 +744,11 @@ Public Class Form1
     ''' Any line added must be added to both places at the same position.
     ''' </summary>
     Private Sub saveinifile(ByVal filename As String)
-        Dim infile As StreamWriter = File.CreateText(filename)
+        Dim outfile As StreamWriter = File.CreateText(filename)
         Dim loopy As Integer
         Dim maxloop As Integer
 
-        infile.WriteLine("bbgversion_1.0.0")
+        outfile.WriteLine("bbgversion_1.0.0")
 
         If basePaths.Count > 10 Then
             maxloop = 10
@@ -756,11 +756,11 @@ Public Class Form1
             maxloop = ComboBoxBasePath.Items.Count
         End If
 
-        infile.WriteLine(maxloop)
+        outfile.WriteLine(maxloop)
         ' Paths are written oldest first, at most 10 per list. Reloading through addToComboBox*,
         ' which inserts at the front, rebuilds the newest-first order.
         For loopy = maxloop - 1 To 0 Step -1
-            infile.WriteLine(basePaths(loopy).ToString)
+            outfile.WriteLine(basePaths(loopy).ToString)
         Next
 
         If savePaths.Count > 10 Then
@@ -769,56 +769,56 @@ Public Class Form1
             maxloop = ComboBoxSavePath.Items.Count
         End If
 
-        infile.WriteLine(maxloop)
+        outfile.WriteLine(maxloop)
         For loopy = maxloop - 1 To 0 Step -1
-            infile.WriteLine(savePaths(loopy).ToString)
+            outfile.WriteLine(savePaths(loopy).ToString)
         Next
 
-        infile.WriteLine(currentPicture.ToString)
-        infile.WriteLine(NumericUpDownMaxHeight.Value)
-        infile.WriteLine(NumericUpDownMaxWidth.Value)
+        outfile.WriteLine(currentPicture.ToString)
+        outfile.WriteLine(NumericUpDownMaxHeight.Value)
+        outfile.WriteLine(NumericUpDownMaxWidth.Value)
         If CheckBoxIncreaseSmallPic.Checked Then
-            infile.WriteLine("increase")
+            outfile.WriteLine("increase")
         Else
-            infile.WriteLine("dontincrease")
+            outfile.WriteLine("dontincrease")
         End If
         If CheckBoxResizePic.Checked Then
-            infile.WriteLine("resize")
+            outfile.WriteLine("resize")
         Else
-            infile.WriteLine("dontresize")
+            outfile.WriteLine("dontresize")
         End If
         If SvenskaToolStripMenuItem.Checked = True Then
-            infile.WriteLine("Svenska")
+            outfile.WriteLine("Svenska")
         Else
-            infile.WriteLine("English")
+            outfile.WriteLine("English")
         End If
         If FilnamnToolStripMenuItem.Checked = True Then
-            infile.WriteLine("sortByFileName")
+            outfile.WriteLine("sortByFileName")
         Else
-            infile.WriteLine("sortByDate")
+            outfile.WriteLine("sortByDate")
         End If
         If FF5prcToolStripMenuItem.Checked = True Then
-            infile.WriteLine("ff05prc")
+            outfile.WriteLine("ff05prc")
         Else
             If FF10prcToolStripMenuItem.Checked = True Then
-                infile.WriteLine("ff10prc")
+                outfile.WriteLine("ff10prc")
             Else
                 If FF20prcToolStripMenuItem.Checked = True Then
-                    infile.WriteLine("ff20prc")
+                    outfile.WriteLine("ff20prc")
                 Else
                     If FF5pixToolStripMenuItem.Checked = True Then
-                        infile.WriteLine("ff05pix")
+                        outfile.WriteLine("ff05pix")
                     Else
                         If FF10pixToolStripMenuItem.Checked = True Then
-                            infile.WriteLine("ff10pix")
+                            outfile.WriteLine("ff10pix")
                         Else
                             If FF20pixToolStripMenuItem.Checked = True Then
-                                infile.WriteLine("ff20pix")
+                                outfile.WriteLine("ff20pix")
                             Else
                                 If FF50pixToolStripMenuItem.Checked = True Then
-                                    infile.WriteLine("ff50pix")
+                                    outfile.WriteLine("ff50pix")
                                 Else
-                                    infile.WriteLine("ff10prc")
+                                    outfile.WriteLine("ff10prc")
                                 End If
                             End If
                         End If
@@ -828,20 +828,20 @@ Public Class Form1
         End If
 
         If PNGToolStripMenuItem1.Checked = True Then
-            infile.WriteLine("png")
+            outfile.WriteLine("png")
         Else
             If JPEGToolStripMenuItem1.Checked = True Then
-                infile.WriteLine("jpeg")
+                outfile.WriteLine("jpeg")
             Else
                 If TiffToolStripMenuItem1.Checked = True Then
-                    infile.WriteLine("tiff")
+                    outfile.WriteLine("tiff")
                 Else
-                    infile.WriteLine("bmp")
+                    outfile.WriteLine("bmp")
                 End If
             End If
         End If
 
-        infile.Close()
+        outfile.Close()
     End Sub
 
     '0 = allt gick bra, 1 = Filen existerar inte, 2 = Filfel någonstans eller filfel
