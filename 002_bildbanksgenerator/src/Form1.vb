@@ -91,27 +91,27 @@ Public Class Form1
             Dim thisFileInfoBmpCaps As FileInfo
 
             For Each thisFileInfoBmp In FileInfoBmp
-                filename(amountOfFilenames) = thisFileInfoBmp.Name.ToString
+                filename(amountOfFilenames) = thisFileInfoBmp.Name
                 amountOfFilenames = amountOfFilenames + 1
             Next
 
             For Each thisFileInfoTiff In FileInfoTiff
-                filename(amountOfFilenames) = thisFileInfoTiff.Name.ToString
+                filename(amountOfFilenames) = thisFileInfoTiff.Name
                 amountOfFilenames = amountOfFilenames + 1
             Next
 
             For Each thisFileInfoJpeg In FileInfoJpeg
-                filename(amountOfFilenames) = thisFileInfoJpeg.Name.ToString
+                filename(amountOfFilenames) = thisFileInfoJpeg.Name
                 amountOfFilenames = amountOfFilenames + 1
             Next
 
             For Each thisFileInfoPng In FileInfoPng
-                filename(amountOfFilenames) = thisFileInfoPng.Name.ToString
+                filename(amountOfFilenames) = thisFileInfoPng.Name
                 amountOfFilenames = amountOfFilenames + 1
             Next
 
             For Each thisFileInfoBmpCaps In FileInfoBmpCaps
-                filename(amountOfFilenames) = thisFileInfoBmpCaps.Name.ToString
+                filename(amountOfFilenames) = thisFileInfoBmpCaps.Name
                 amountOfFilenames = amountOfFilenames + 1
             Next
         Else
@@ -359,7 +359,7 @@ Public Class Form1
             Try
                 ' This relies on ComboBoxBasePath.Text ending in a backslash, which
                 ' basePathChanged ensures.
-                picExifData = ExifFile.Read(ComboBoxBasePath.Text & filename(currentPicture).ToString)
+                picExifData = ExifFile.Read(ComboBoxBasePath.Text & filename(currentPicture))
                 file.Properties.Add(picExifData.Properties.Item(ExifTag.DateTimeOriginal))
                 file.Properties.Add(picExifData.Properties.Item(ExifTag.DateTimeDigitized))
                 file.Properties.Add(picExifData.Properties.Item(ExifTag.Flash))
@@ -470,7 +470,7 @@ Public Class Form1
             currentPicture = 0
             retrieveFileNamesFromDirectory()
             If (amountOfFilenames > 0) Then
-                Dim tempPath As String = ComboBoxBasePath.Text + filename(currentPicture).ToString
+                Dim tempPath As String = ComboBoxBasePath.Text + filename(currentPicture)
                 If (IO.File.Exists(tempPath)) Then
                     loadAndDrawCurrentPicture()
                     PictureBox1.Visible = True
@@ -561,7 +561,7 @@ Public Class Form1
 
             Dim picExifData As ExifFile
 
-            Dim tempPath As String = ComboBoxBasePath.Text + filename(currentPicture).ToString
+            Dim tempPath As String = ComboBoxBasePath.Text + filename(currentPicture)
             If (IO.File.Exists(tempPath)) Then
                 Dim fs As New FileStream(tempPath, FileMode.Open, FileAccess.Read)
                 Dim oldBmp As Bitmap = bmp
@@ -685,7 +685,7 @@ Public Class Form1
     ''' </summary>
     Private Sub EraseCropRectangle()
 
-        Dim fs As New FileStream(ComboBoxBasePath.Text + filename(currentPicture).ToString, FileMode.Open, FileAccess.Read)
+        Dim fs As New FileStream(ComboBoxBasePath.Text + filename(currentPicture), FileMode.Open, FileAccess.Read)
         Dim oldBmp As Bitmap = bmp
         bmp = New Bitmap(fs)
         fs.Close()
@@ -760,7 +760,7 @@ Public Class Form1
         ' Paths are written oldest first, at most 10 per list. Reloading through addToComboBox*,
         ' which inserts at the front, rebuilds the newest-first order.
         For loopy = maxloop - 1 To 0 Step -1
-            outfile.WriteLine(basePaths(loopy).ToString)
+            outfile.WriteLine(basePaths(loopy))
         Next
 
         If savePaths.Count > 10 Then
@@ -771,7 +771,7 @@ Public Class Form1
 
         outfile.WriteLine(maxloop)
         For loopy = maxloop - 1 To 0 Step -1
-            outfile.WriteLine(savePaths(loopy).ToString)
+            outfile.WriteLine(savePaths(loopy))
         Next
 
         outfile.WriteLine(currentPicture.ToString)
@@ -1062,7 +1062,7 @@ Public Class Form1
     End Sub
 
     Private Sub ButtonDeletePic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDeletePic.Click
-        Dim filePath As String = ComboBoxBasePath.Text + filename(currentPicture).ToString
+        Dim filePath As String = ComboBoxBasePath.Text + filename(currentPicture)
 
         If (IO.File.Exists(filePath) = True) Then
             Dim result As DialogResult
